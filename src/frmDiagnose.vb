@@ -280,11 +280,11 @@ Public Class frmDiagnose
 
             If intConfigfail > 0 Then
                 LstResult.Items.Add("Overall Configuration :FAIL")
-                strConfigResult = "Overall Configuration :FAIL"
+                strConfigResult = "FAIL"
                 picConfig.BackgroundImage = My.Resources.FAIL
             ElseIf intConfigfail = 0 Then
                 LstResult.Items.Add("Overall Configuration :PASS")
-                strConfigResult = "Overall Configuration :PASS"
+                strConfigResult = "PASS"
                 picConfig.BackgroundImage = My.Resources.PASS
             End If
             LstResult.Refresh()
@@ -476,6 +476,7 @@ Public Class frmDiagnose
                         End If
                     End If
                 Next
+                txtQuantity.Text = mycount
 
                 ' Any counted edge passes.
                 If mycount = 0 Then

@@ -577,7 +577,7 @@ Public Class frmDiagnose
                     LstResult.Items.Add("Testing Input Data:RED TOWER LIGHT FAIL")
                 End If
             Else
-                LstResult.Items.Add("TTesting Input Data:RED TOWER LIGHT CANCEL")
+                LstResult.Items.Add("Testing Input Data:RED TOWER LIGHT CANCEL")
             End If
             Try
 

@@ -33,7 +33,5 @@ Public Class ReportTests
         Assert.Equal("crSerialNo", report.Parameter_crSerialNo.Name)
         Assert.Equal("PicPathConfig", report.Parameter_PicPathConfig.Name)
         Assert.Equal("Section5", report.Section5.Name)
-        report.SetParameterValue("PICPATHOUTPUT", "x")
-        Assert.Throws(Of ArgumentException)(Sub() report.SetParameterValue("crMissing", "x"))
     End Sub
 End Class

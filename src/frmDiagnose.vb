@@ -128,12 +128,15 @@ Public Class frmDiagnose
             Mail.Priority = MailPriority.High
 
             Dim strHost As String = "mail.customer.example"
-            Dim SmtpMail As New SmtpClient(strHost)
-            SmtpMail.Port = 26
-            SmtpMail.Send(Mail)
+            Using SmtpMail As New SmtpClient(strHost)
+                SmtpMail.Port = 26
+                SmtpMail.Send(Mail)
+            End Using
             MsgBox("Email Sent")
         Catch ex As Exception
             MsgBox("Email Sending Error::" & ex.Message)
+        Finally
+            Mail.Dispose()
         End Try
     End Sub
 
@@ -163,7 +166,8 @@ Public Class frmDiagnose
         Dim intRowCount As Integer
 
         intRowCount = LstResult.Items.Count
-        ' With an empty list the loop does not run, and strTestResultLst keeps its earlier value.
+        ' With an empty list the loop does not run, and the report gets an empty list.
+        strTestResultLst = ""
         For i = 0 To intRowCount - 1
             If i = 0 Then
                 strTestResultLst = LstResult.Items(i)
@@ -191,6 +195,7 @@ Public Class frmDiagnose
         Dim fResult As Boolean
         Try
 
+            intConfigfail = 0
             LstResult.Items.Add("Configuring...." & vbTab)
             LstResult.Refresh()
             ' An exception in any step skips the remaining steps. It is not counted in
@@ -311,6 +316,7 @@ Public Class frmDiagnose
         Dim fResult As Boolean
 
         Try
+            intNoFail = 0
             LstResult.Items.Add("Probing Data...." & vbTab)
             LstResult.Items.Add("Checking Terminal Communication Interface...." & vbTab)
 
@@ -451,6 +457,7 @@ Public Class frmDiagnose
 
         Try
 
+            intTestInputFail = 0
             LstResult.Items.Add("Testing Input Data......")
 
             dlgResult = MsgBox("Please ensure PULSE signal is active!! If there is no active pulse, system would declare diagnostic as FAIL!", MsgBoxStyle.Critical + MsgBoxStyle.OkCancel)
@@ -458,7 +465,8 @@ Public Class frmDiagnose
             If dlgResult = MsgBoxResult.Ok Then
 
                 ' Counts falling edges of bit 3 over 50 back-to-back reads with no delay between
-                ' them. For example, reads of 8, 8, 0, 8, 0 add 2 to mycount.
+                ' them. For example, reads of 8, 8, 0, 8, 0 give a mycount of 2.
+                mycount = 0
                 For i = 1 To 50
                     RdValue = PT2.ReadPT2
                     ' Only bit value 8 is kept, so the other input bits cannot affect the pulse
@@ -619,6 +627,7 @@ Public Class frmDiagnose
     Private Sub btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn.Click
 
         blnOutput = True
+        intTestOutputFail = 0
         button10_Click(sender, e)
         Thread.Sleep(500)
 
@@ -633,7 +642,7 @@ Public Class frmDiagnose
         Me.Refresh()
         Try
 
-            ' intTestOutputFail is added to by the three light handlers and by Button6.
+            ' intTestOutputFail starts at 0 for this run and is added to by the three light handlers.
             If intTestOutputFail > 0 Then
 
                 LstResult.Items.Add("Testing Input Data:FAIL")

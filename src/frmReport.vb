@@ -13,6 +13,8 @@ Public Class frmReport
     ''' </summary>
     Private Sub frmReport_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim crReport As New crMain
+        ' The report is released with the window.
+        AddHandler Disposed, Sub() crReport.Dispose()
 
 
         crReport.SetParameterValue("crDate", Format(Now, "dd-MMM-yyyy HH:mm"))

@@ -25,6 +25,12 @@ Public Class ReportTests
         Assert.Contains("Configuration: " & strImages & "PASS.png", strPage)
         Dim report As frmReport = Application.OpenForms.OfType(Of frmReport).Single()
         Assert.Equal(strPage.TrimEnd(), Find(report, Function(c) TypeOf c Is TextBox).Text.TrimEnd())
+
+        ' After CLEAR RESULT the report carries no list lines from before.
+        report.Close()
+        Click(main, "btnClear")
+        Answering(Sub() Click(main, "btnPrint"), Reply("PT2 Test Printer"))
+        Assert.DoesNotContain("Overall Communication", File.ReadAllText(strPrinted))
     End Sub
 
     <Fact>

@@ -4,7 +4,7 @@ Public Class TerminalTests
     Inherits WindowTest
 
     Private Shared Sub SetInputs(ByVal strPath As String, ByVal strInputs As String)
-        File.WriteAllText(strPath, File.ReadAllText(strPath).Replace("inputs=8 0", "inputs=" & strInputs))
+        File.WriteAllText(strPath, Text.RegularExpressions.Regex.Replace(File.ReadAllText(strPath), "inputs=[^\r\n]*", "inputs=" & strInputs))
     End Sub
 
     <Fact>
@@ -21,12 +21,16 @@ Public Class TerminalTests
         Assert.Contains("Checking Receive Configuration....FAIL" & vbTab, Results(main))
         Assert.Contains("Configure I/O Configuration....FAIL" & vbTab, Results(main))
         Assert.Equal("FAIL", strCommResult)
+
+        ' Once the terminal is attached, the same window passes again.
+        AttachTerminal()
+        Click(main, "Button2")
+        Assert.Equal("PASS", strCommResult)
     End Sub
 
     <Fact>
     Public Sub TestInputCountsPulsesAndSeesEachLight()
         AttachTerminal()
-        mycount = 0
         Dim main As frmDiagnose = OpenMain()
         Dim prompts As List(Of String) = Answering(Sub() Click(main, "btnTestInput"), Reply(), Reply(), Reply(), Reply())
         Assert.Equal(4, prompts.Count)
@@ -40,19 +44,34 @@ Public Class TerminalTests
 
     <Fact>
     Public Sub TestInputLogsACancelAndFailsALightThatStaysOff()
-        SetInputs(AttachTerminal(), "9 1")
+        Dim strPath As String = AttachTerminal()
+        SetInputs(strPath, "9 1")
         Dim main As frmDiagnose = OpenMain()
         Answering(Sub() Click(main, "btnTestInput"), Reply(strButton:="Cancel"), Reply(), Reply(), Reply())
         Assert.Contains("Testing Input Data:PULSE CANCEL", Results(main))
         Assert.Contains("Testing Input Data:GREEN TOWER LIGHT FAIL", Results(main))
         Assert.Contains("Testing Input Data:YELLOW  TOWER LIGHT PASS", Results(main))
         Assert.Equal("FAIL", strInputResult)
+
+        ' Each run counts afresh: a good run passes after a failed one, and a run without pulses
+        ' fails after one with them.
+        SetInputs(strPath, "8 0")
+        Answering(Sub() Click(main, "btnTestInput"), Reply(), Reply(), Reply(), Reply())
+        Assert.Equal("PASS", strInputResult)
+        SetInputs(strPath, "0")
+        Answering(Sub() Click(main, "btnTestInput"), Reply(), Reply(), Reply(), Reply())
+        Assert.Contains("Testing Input Data:PULSE FAIL", Results(main))
+        Assert.Equal("0", Named(main, "txtQuantity").Text)
     End Sub
 
     <Fact>
     Public Sub TestOutputLeavesGreenOn()
         Dim strPath As String = AttachTerminal()
         Dim main As frmDiagnose = OpenMain()
+        File.Delete(strPath)
+        Click(main, "btn")
+        Assert.Equal("FAIL", strOutputResult)
+        strPath = AttachTerminal()
         Click(main, "btn")
         Assert.Contains("outputs=5", File.ReadAllLines(strPath))
         Assert.Contains("RED Test Output:PASS" & vbLf & "YELLOW Test Output:PASS" & vbLf & "GREEN Test Output:PASS" & vbLf & "Testing Input Data:PASS", Results(main))
@@ -91,6 +110,10 @@ Public Class TerminalTests
     Public Sub ConfigureWritesTheSettings()
         Dim strPath As String = AttachTerminal()
         Dim main As frmDiagnose = OpenMain()
+        File.Delete(strPath)
+        Click(main, "Button12")
+        Assert.Equal("FAIL", strConfigResult)
+        strPath = AttachTerminal()
         Click(main, "Button12")
         Dim settings As String() = File.ReadAllLines(strPath)
         For Each strSetting As String In {"fnRxLED=0", "fnTxLED=0", "fnHardwareFlowControl=0", "fnULoad=0", "fnSuspend=0", "fnSetBaudRate=9600", "ConfigureMCP2200=15 9600 0 0 False False False", "ConfigureIoDefaultOutput=15 15"}

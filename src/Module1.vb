@@ -1,6 +1,3 @@
-Imports PT2TestConfig.crMain
-Imports MEXTERPT2.PT2
-
 Module Module1
     Public strTestResultLst, strSerialNo, strPrinterName As String
     Public PT2 As New MEXTERPT2.PT2

@@ -1,7 +1,6 @@
 Imports System.Threading
 Imports System.Net.Mail
 Imports SimpleIO
-Imports System.Drawing.Imaging
 
 Public Class frmDiagnose
     ''' <summary>

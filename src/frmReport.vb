@@ -1,10 +1,3 @@
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.ReportSource
-Imports CrystalDecisions.Shared
-Imports CrystalDecisions.Windows.Forms
-Imports System.Data.OleDb
-Imports System.Data.SqlClient
-
 Public Class frmReport
     Private _CustCompany, _CustName, _CustOffice, _CustHP, _CustEmail As String
     ''' <summary>

@@ -17,7 +17,7 @@ Public Class frmDiagnose
     Dim bFirstTime As Boolean = True
     Dim intFail As Integer
     Dim strPrevConn As String = "Not Connected"
-    Dim intNoFail As Integer = 0
+    Dim intCommFail As Integer = 0
     Dim intTestInputFail As Integer = 0
     Dim intTestOutputFail As Integer = 0
     Dim intConfigfail As Integer = 0
@@ -25,7 +25,7 @@ Public Class frmDiagnose
     Dim intCurrLang As Integer
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDiagnose_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         blnDiagnostic = False
         blnInput = False
         blnOutput = False
@@ -315,7 +315,7 @@ Public Class frmDiagnose
         Dim fResult As Boolean
 
         Try
-            intNoFail = 0
+            intCommFail = 0
             LstResult.Items.Add("Probing Data...." & vbTab)
             LstResult.Items.Add("Checking Terminal Communication Interface...." & vbTab)
 
@@ -327,7 +327,7 @@ Public Class frmDiagnose
                 LstResult.Items.Add("Checking Receive Configuration....PASS" & vbTab)
             Else
                 LstResult.Items.Add("Checking Receive Configuration....FAIL" & vbTab)
-                intNoFail = intNoFail + 1
+                intCommFail = intCommFail + 1
             End If
             LstResult.Refresh()
 
@@ -337,7 +337,7 @@ Public Class frmDiagnose
                 LstResult.Items.Add("Checking Transmit Configuration....PASS" & vbTab)
             Else
                 LstResult.Items.Add("Checking Transmit Configuration....FAIL" & vbTab)
-                intNoFail = intNoFail + 1
+                intCommFail = intCommFail + 1
             End If
             LstResult.Refresh()
 
@@ -347,7 +347,7 @@ Public Class frmDiagnose
                 LstResult.Items.Add("Checking Hardware Control....PASS" & vbTab)
             Else
                 LstResult.Items.Add("Checking Hardware Control....FAIL" & vbTab)
-                intNoFail = intNoFail + 1
+                intCommFail = intCommFail + 1
             End If
             LstResult.Refresh()
 
@@ -357,7 +357,7 @@ Public Class frmDiagnose
                 LstResult.Items.Add("Setting USB Load....PASS" & vbTab)
             Else
                 LstResult.Items.Add("Setting USB Load....FAIL" & vbTab)
-                intNoFail = intNoFail + 1
+                intCommFail = intCommFail + 1
             End If
             LstResult.Refresh()
 
@@ -367,7 +367,7 @@ Public Class frmDiagnose
                 LstResult.Items.Add("Checking USB Suspension....PASS" & vbTab)
             Else
                 LstResult.Items.Add("Checking USB Suspension....FAIL" & vbTab)
-                intNoFail = intNoFail + 1
+                intCommFail = intCommFail + 1
             End If
             LstResult.Refresh()
 
@@ -377,7 +377,7 @@ Public Class frmDiagnose
                 LstResult.Items.Add("Checking Transmission Rate....PASS" & vbTab)
             Else
                 LstResult.Items.Add("Checking Transmission Rate....FAIL" & vbTab)
-                intNoFail = intNoFail + 1
+                intCommFail = intCommFail + 1
             End If
             LstResult.Refresh()
             Thread.Sleep(intSleepTime)
@@ -388,36 +388,36 @@ Public Class frmDiagnose
 
 
         ' The string is read left to right with its first character as bit 0, so "11110000" sets
-        ' bits 0 to 3: n = 1 + 2 + 4 + 8 = 15 = &HF, not &HF0. With s2 = &HF this passes the same
-        ' pair of values that Configure passes.
-        Dim s1 As String = "11110000"
+        ' bits 0 to 3: ioMap = 1 + 2 + 4 + 8 = 15 = &HF, not &HF0. With ioDefault = &HF this passes
+        ' the same pair of values that Configure passes.
+        Dim strIoMap As String = "11110000"
 
-        Dim s2 As UInt16 = Convert.ToUInt32("0F", 16)
-        Dim n As UInt16 = 0
+        Dim ioDefault As UInt16 = Convert.ToUInt32("0F", 16)
+        Dim ioMap As UInt16 = 0
         For i = 0 To 7
             ' Mid returns a one-character string that is compared with the number 1 by implicit
-            ' conversion, so every character of s1 must be a digit or the comparison throws.
-            If Mid(s1, i + 1, 1) = 1 Then
-                n = n Or (2 ^ i)
+            ' conversion, so every character of strIoMap must be a digit or the comparison throws.
+            If Mid(strIoMap, i + 1, 1) = 1 Then
+                ioMap = ioMap Or (2 ^ i)
             End If
         Next
 
-        fResult = SimpleIOClass.ConfigureIoDefaultOutput(CByte(n), CByte(s2))
+        fResult = SimpleIOClass.ConfigureIoDefaultOutput(CByte(ioMap), CByte(ioDefault))
 
         If fResult Then
             LstResult.Items.Add("Configure I/O Configuration....PASS" & vbTab)
         Else
             LstResult.Items.Add("Configure I/O Configuration....FAIL" & vbTab)
 
-            intNoFail = intNoFail + 1
+            intCommFail = intCommFail + 1
         End If
 
         Try
-            If intNoFail > 0 Then
+            If intCommFail > 0 Then
                 LstResult.Items.Add("Overall Communication Diagnostic Test :FAIL")
                 picComm.BackgroundImage = My.Resources.FAIL
                 strCommResult = "FAIL"
-            ElseIf intNoFail = 0 Then
+            ElseIf intCommFail = 0 Then
                 LstResult.Items.Add("Overall Communication Diagnostic Test :PASS")
                 picComm.BackgroundImage = My.Resources.PASS
                 strCommResult = "PASS"
@@ -447,9 +447,9 @@ Public Class frmDiagnose
         ' Static, so it keeps its value between calls. A high read at the end of one run and a low
         ' read at the start of the next count as an edge.
         Static flgRdLow As Boolean
-        Dim intPasA As Integer = 0
-        Dim intPasB As Integer = 0
-        Dim intPasC As Integer = 0
+        Dim intPassGreen As Integer = 0
+        Dim intPassYellow As Integer = 0
+        Dim intPassRed As Integer = 0
         Dim i As Integer
         Dim dlgResult As MsgBoxResult
 
@@ -507,22 +507,22 @@ Public Class frmDiagnose
             If dlgResult = MsgBoxResult.Ok Then
 
 
-                ' Every read overwrites intPasA, so only the last of the 50 reads decides PASS or
-                ' FAIL. A single read with bit 0 cleared does change the panel colour. A cleared
+                ' Every read overwrites intPassGreen, so only the last of the 50 reads decides PASS
+                ' or FAIL. A single read with bit 0 cleared does change the panel colour. A cleared
                 ' bit counts as the light being on; the YELLOW and RED loops below follow the same
                 ' rule with bits 1 and 2.
                 For i = 1 To 50
                     RdValue = PT2.ReadPT2
                     If CBool((RdValue And 1) = 1) Then
-                        intPasA = 0
+                        intPassGreen = 0
                     Else
-                        intPasA = 1
+                        intPassGreen = 1
                         pnlRed.BackColor = Color.Gray
                         pnlYellow.BackColor = Color.Gray
                         pnlGreen.BackColor = Color.Green
                     End If
                 Next
-                If intPasA = 1 Then
+                If intPassGreen = 1 Then
                     LstResult.Items.Add("Testing Input Data:GREEN TOWER LIGHT PASS")
                 Else
                     intTestInputFail = intTestInputFail + 1
@@ -541,15 +541,15 @@ Public Class frmDiagnose
 
                     RdValue = PT2.ReadPT2
                     If CBool((RdValue And 2) = 2) Then
-                        intPasB = 0
+                        intPassYellow = 0
                     Else
-                        intPasB = 1
+                        intPassYellow = 1
                         pnlRed.BackColor = Color.Gray
                         pnlYellow.BackColor = Color.Yellow
                         pnlGreen.BackColor = Color.Gray
                     End If
                 Next
-                If intPasB = 1 Then
+                If intPassYellow = 1 Then
                     LstResult.Items.Add("Testing Input Data:YELLOW  TOWER LIGHT PASS")
                 Else
                     intTestInputFail = intTestInputFail + 1
@@ -568,15 +568,15 @@ Public Class frmDiagnose
                     RdValue = PT2.ReadPT2
 
                     If CBool((RdValue And 4) = 4) Then
-                        intPasC = 0
+                        intPassRed = 0
                     Else
-                        intPasC = 1
+                        intPassRed = 1
                         pnlRed.BackColor = Color.Red
                         pnlYellow.BackColor = Color.Gray
                         pnlGreen.BackColor = Color.Gray
                     End If
                 Next
-                If intPasC = 1 Then
+                If intPassRed = 1 Then
                     LstResult.Items.Add("Testing Input Data:RED TOWER LIGHT PASS")
                 Else
 

@@ -221,7 +221,6 @@ Public Class CachedcrMain
     
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Returns Nothing for every request, so no request-specific cache key is supplied.
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

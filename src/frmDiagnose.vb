@@ -9,10 +9,9 @@ Public Class frmDiagnose
     Const mcp2200_vid As UInteger = &H4D8
     Const mcp2200_pid As UInteger = &HDF
     ''' <summary>
-    ''' Declared without a type, so it holds an Object. It gives a 500 ms pause between device steps
-    ''' and 900 ms before the first one.
+    ''' The pause in milliseconds between device steps; the first step waits 400 ms more.
     ''' </summary>
-    Dim intSleepTime = 500
+    Dim intSleepTime As Integer = 500
 
     Dim bFirstTime As Boolean = True
     Dim intFail As Integer
@@ -113,7 +112,7 @@ Public Class frmDiagnose
             ' nothing is sent.
             Mail.From = New MailAddress(strEmail)
             Mail.To.Add("diagnostics@support.example")
-            Mail.Subject = "EST-PT2 Problem " & lblSerialNo.Text & ""
+            Mail.Subject = "EST-PT2 Problem " & lblSerialNo.Text
             ' The body carries the four result strings, not the list contents. They read NOT
             ' TESTED or NOT CONFIGURED until a test sets them.
             Mail.Body = "<html><body>Hi, <br/><br/>Below are the details of PT2 Troubleshooting application." & _
@@ -189,8 +188,6 @@ Public Class frmDiagnose
     ''' FAIL makes the overall configuration FAIL. Returns Nothing, and the caller uses no result.
     ''' </summary>
     Public Function Configure()
-        Dim i As Integer = 1
-
         Dim fResult As Boolean
         Try
 
@@ -472,12 +469,12 @@ Public Class frmDiagnose
                     ' count.
                     RdValue = RdValue And CUInt(8)
 
-                    If CBool(RdValue > 0) Then
+                    If RdValue > 0 Then
                         flgRdLow = True
                     End If
 
                     If flgRdLow Then
-                        If CBool(RdValue = 0) Then
+                        If RdValue = 0 Then
                             flgRdLow = False
                             mycount = mycount + 1
                         End If
@@ -513,7 +510,7 @@ Public Class frmDiagnose
                 ' rule with bits 1 and 2.
                 For i = 1 To 50
                     RdValue = PT2.ReadPT2
-                    If CBool((RdValue And 1) = 1) Then
+                    If (RdValue And 1) = 1 Then
                         intPassGreen = 0
                     Else
                         intPassGreen = 1
@@ -540,7 +537,7 @@ Public Class frmDiagnose
                 For i = 1 To 50
 
                     RdValue = PT2.ReadPT2
-                    If CBool((RdValue And 2) = 2) Then
+                    If (RdValue And 2) = 2 Then
                         intPassYellow = 0
                     Else
                         intPassYellow = 1
@@ -567,7 +564,7 @@ Public Class frmDiagnose
                 For i = 1 To 50
                     RdValue = PT2.ReadPT2
 
-                    If CBool((RdValue And 4) = 4) Then
+                    If (RdValue And 4) = 4 Then
                         intPassRed = 0
                     Else
                         intPassRed = 1
@@ -628,15 +625,15 @@ Public Class frmDiagnose
         blnOutput = True
         intTestOutputFail = 0
         button10_Click(sender, e)
-        Thread.Sleep(500)
+        Thread.Sleep(intSleepTime)
 
         Me.Refresh()
         button11_Click(sender, e)
-        Thread.Sleep(500)
+        Thread.Sleep(intSleepTime)
 
         Me.Refresh()
         Button7_Click(sender, e)
-        Thread.Sleep(500)
+        Thread.Sleep(intSleepTime)
 
         Me.Refresh()
         Try
